@@ -115,6 +115,7 @@ Public Class Form1
 
         If PasswordDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then
             Me.Close()
+            Exit Sub
         End If
 
         'make sure trial is not expired
@@ -134,6 +135,7 @@ Public Class Form1
 
                 If TrialDialog.ShowDialog <> Windows.Forms.DialogResult.OK Then
                     Me.Close()
+                    Exit Sub
                 End If
             Else
                 Dim yea As Integer = trielld
@@ -191,6 +193,7 @@ Public Class Form1
 
             If TrialDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then
                 Me.Close()
+                Exit Sub
             End If
         End If
 
@@ -363,9 +366,10 @@ Public Class Form1
 
     Private Sub LinkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel1.LinkClicked
         Dim browserloader As New Process
-        ' Starting a URL hands it to the default browser, which requests the page from the local
+        ' xdg-open hands the address to the desktop's browser, which requests the page from the local
         ' machine.
-        browserloader.StartInfo.FileName = "http://127.0.0.1/tif.htm"
+        browserloader.StartInfo.FileName = "xdg-open"
+        browserloader.StartInfo.Arguments = "http://127.0.0.1/tif.htm"
         browserloader.Start()
     End Sub
 End Class

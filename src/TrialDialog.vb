@@ -45,7 +45,7 @@ Public Class TrialDialog
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Process.Start(website)
+        Process.Start("xdg-open", website)
     End Sub
 
     Private Sub UninstallButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UninstallButton.Click
