@@ -15,7 +15,7 @@ Module Module1
     ''' <summary>The folder that the program runs from, where KDTserv.exe, www\ and t.txt stand.</summary>
     Public ReadOnly Property ProgramDir As String
         Get
-            Return IO.Path.GetDirectoryName(Reflection.Assembly.GetExecutingAssembly.Location)
+            Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)
         End Get
     End Property
 
