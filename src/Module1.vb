@@ -55,6 +55,6 @@ Module Module1
         IO.File.Delete(AppDataFolder & "\gxq001.dll")
 
         Saved = True
-        Process.Start("cmd.exe", "/c """ & AppDomain.CurrentDomain.BaseDirectory & "\uninstall.bat"" """ & ProgramDir & """")
+        Process.Start("cmd.exe", "/c """ & ProgramDir & "\uninstall.bat"" """ & ProgramDir & """")
     End Sub
 End Module

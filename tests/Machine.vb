@@ -56,6 +56,12 @@ Public MustInherit Class Machine
         IO.File.WriteAllLines(AppDataFolder & "/gxq002.dll", {stamp.Year, stamp.Month, stamp.Day, stamp.Hour, stamp.Minute, stamp.Second, spent}.Select(Function(n) n.ToString()))
     End Sub
 
+    ''' <summary>When the trial file was last stamped.</summary>
+    Protected Function TrialStamp() As Date
+        Dim trial = IO.File.ReadAllLines(AppDataFolder & "/gxq002.dll")
+        Return New Date(trial(0), trial(1), trial(2), trial(3), trial(4), trial(5))
+    End Function
+
     ''' <summary>Starts the main window of an installed trial build with 5 days left, logged in.</summary>
     Protected Function LoggedIn() As Form1
         SetPassword()
