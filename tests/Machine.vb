@@ -10,6 +10,7 @@ Imports System.Reflection
 Public MustInherit Class Machine
     Implements IDisposable
 
+    Private Shared ReadOnly SystemPath As String = Environment.GetEnvironmentVariable("PATH")
     Protected ReadOnly Root As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     Protected ReadOnly HostsFile As String = Root & "/Windows/System32/drivers/etc/hosts"
     Protected ReadOnly Desktop As String = Root & "/Desktop"
@@ -33,7 +34,7 @@ Public MustInherit Class Machine
         Environment.SetEnvironmentVariable("SystemRoot", Root & "/Windows")
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Root & "/config")
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Desktop)
-        Environment.SetEnvironmentVariable("PATH", Root & "/bin:" & Environment.GetEnvironmentVariable("PATH"))
+        Environment.SetEnvironmentVariable("PATH", Root & "/bin:" & SystemPath)
         StopServer()
         Microsoft.Win32.Registry.CurrentUser.CreateSubKey(UninstallKey).Close()
         Microsoft.Win32.Registry.LocalMachine.CreateSubKey(RunKey).Close()
