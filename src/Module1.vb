@@ -5,7 +5,7 @@ Module Module1
     Public Authenticated As Boolean
     Public Saved As Boolean
 
-    ''' <summary>The user's application-data folder, where gxq001.dll (password, hint) and gxq002.dll (trial data) are kept.</summary>
+    ''' <summary>The user's application-data folder, where gxq001.dll (hashed password, hint) and gxq002.dll (trial data) are kept.</summary>
     Public ReadOnly Property AppDataFolder As String
         Get
             Return Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData)
@@ -18,6 +18,16 @@ Module Module1
             Return AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)
         End Get
     End Property
+
+    ''' <summary>
+    ''' The password's line in gxq001.dll: its salt and its PBKDF2 hash, so that the password itself
+    ''' is never written to disk.
+    ''' </summary>
+    Public Function HashPassword(ByVal password As String, ByVal salt As Byte()) As String
+        Using pbkdf2 As New Security.Cryptography.Rfc2898DeriveBytes(password, salt, 100000, Security.Cryptography.HashAlgorithmName.SHA256)
+            Return Convert.ToBase64String(salt) & ":" & Convert.ToBase64String(pbkdf2.GetBytes(32))
+        End Using
+    End Function
 
     Public ReadOnly Property HostsFilePath As String
         Get

@@ -1,8 +1,8 @@
 Public Class PasswordDialog
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        ' gxq001.dll holds the password on its first line and the hint on its second, as SetPassDialog
-        ' writes them.
+        ' gxq001.dll holds the password's salt and hash on its first line and the hint on its second,
+        ' as SetPassDialog writes them.
         Dim F As New IO.FileStream(AppDataFolder & "\gxq001.dll", IO.FileMode.Open)
         Dim reader As New IO.StreamReader(F)
 
@@ -14,7 +14,7 @@ Public Class PasswordDialog
         reader.Dispose()
         F.Dispose()
 
-        If PassBox.Text = password Then
+        If HashPassword(PassBox.Text, Convert.FromBase64String(password.Split(":"c)(0))) = password Then
             Authenticated = True
             Me.DialogResult = Windows.Forms.DialogResult.OK
             Me.Close()

@@ -10,7 +10,9 @@ Public Class SetPassDialog
             Dim F As New IO.FileStream(AppDataFolder & "\gxq001.dll", IO.FileMode.Create)
             Dim writer As New IO.StreamWriter(F)
 
-            writer.WriteLine(PassBox.Text)
+            Dim salt(15) As Byte
+            Security.Cryptography.RandomNumberGenerator.Create().GetBytes(salt)
+            writer.WriteLine(HashPassword(PassBox.Text, salt))
             writer.WriteLine(HintBox.Text)
 
             writer.Close()

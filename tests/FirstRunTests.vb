@@ -22,7 +22,7 @@ Public Class FirstRunTests
         Assert.Equal(IO.File.ReadAllText(Desktop & "/EVLADOR Site Blocker.lnk"), IO.File.ReadAllText(StartMenuFolder & "/EVLADOR Site Blocker.lnk"))
         Assert.Contains("RMDIR /S /Q %1", IO.File.ReadAllLines(ProgramDir & "/uninstall.bat"))
         Assert.Equal("""" & ProgramDir & "\KDTserv.exe"" """ & ProgramDir & "\www""", Microsoft.Win32.Registry.LocalMachine.OpenSubKey(RunKey).GetValue("EVLADORServ"))
-        Assert.Equal({"secret", "the usual"}, IO.File.ReadAllLines(AppDataFolder & "/gxq001.dll"))
+        Assert.DoesNotContain("secret", IO.File.ReadAllText(AppDataFolder & "/gxq001.dll"))
         Assert.Equal("0", IO.File.ReadAllLines(AppDataFolder & "/gxq002.dll")(6))
     End Sub
 

@@ -49,7 +49,7 @@ Public MustInherit Class Machine
 
     ''' <summary>The password file that SetPassDialog writes: password "secret", hint "the usual".</summary>
     Protected Sub SetPassword()
-        IO.File.WriteAllLines(AppDataFolder & "/gxq001.dll", {"secret", "the usual"})
+        IO.File.WriteAllLines(AppDataFolder & "/gxq001.dll", {HashPassword("secret", New Byte(15) {}), "the usual"})
     End Sub
 
     ''' <summary>The trial file as UpdateTrialData writes it, stamped at the given time.</summary>

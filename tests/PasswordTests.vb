@@ -10,7 +10,9 @@ Public Class PasswordTests
             Assert.Equal(DialogResult.OK, dialog.ShowDialog())
             Assert.Equal({"ERROR: You must fill in all three fields.", "ERROR: Passwords do not match."}, user.Said)
         End Using
-        Assert.Equal({"a", "h"}, IO.File.ReadAllLines(AppDataFolder & "/gxq001.dll"))
+        Dim stored = IO.File.ReadAllLines(AppDataFolder & "/gxq001.dll")
+        Assert.NotEqual("a", stored(0))
+        Assert.Equal("h", stored(1))
     End Sub
 
     <Fact>
@@ -47,6 +49,9 @@ Public Class PasswordTests
         Using user As New User(User.Enter("PassBox", "new", "ConfirmBox", "new", "HintBox", "newer", "OK_Button"))
             main.ChagePasswordButton.PerformClick()
         End Using
-        Assert.Equal({"new", "newer"}, IO.File.ReadAllLines(AppDataFolder & "/gxq001.dll"))
+        Assert.NotEqual("new", IO.File.ReadAllLines(AppDataFolder & "/gxq001.dll")(0))
+        Using dialog As New PasswordDialog, user As New User(User.Enter("PassBox", "new", "OK_Button"))
+            Assert.Equal(DialogResult.OK, dialog.ShowDialog())
+        End Using
     End Sub
 End Class
