@@ -47,9 +47,9 @@ Public MustInherit Class Machine
         Global.NorvaTro.My.MyProject.Forms.TrialDialog = Nothing
     End Sub
 
-    ''' <summary>The password file that SetPassDialog writes: password "secret", hint "the usual".</summary>
+    ''' <summary>The password file that SetPassDialog writes: password "secret" (salt of zeros), hint "the usual".</summary>
     Protected Sub SetPassword()
-        IO.File.WriteAllLines(AppDataFolder & "/gxq001.dll", {HashPassword("secret", New Byte(15) {}), "the usual"})
+        IO.File.WriteAllLines(AppDataFolder & "/gxq001.dll", {"AAAAAAAAAAAAAAAAAAAAAA==:uLzr8VOIfPgKJMy5y/LISltaQC6CRENEAMIiT8kYtf8=", "the usual"})
     End Sub
 
     ''' <summary>The trial file as UpdateTrialData writes it, stamped at the given time.</summary>
