@@ -54,10 +54,10 @@ Public Class Form1
 
 
             'create uninstall.bat
-            Dim uninstallsw As New IO.FileStream(AppDomain.CurrentDomain.BaseDirectory & "\uninstall.bat", IO.FileMode.Create)
-            Dim uninstalllil As New IO.StreamWriter(uninstallsw)
+            Dim uninstallStream As New IO.FileStream(AppDomain.CurrentDomain.BaseDirectory & "\uninstall.bat", IO.FileMode.Create)
+            Dim uninstallWriter As New IO.StreamWriter(uninstallStream)
 
-            With uninstalllil
+            With uninstallWriter
                 .WriteLine("@ECHO OFF")
                 .WriteLine("CLS")
                 ' %1 is the first argument given to the batch file, and /S /Q removes the whole
@@ -67,10 +67,10 @@ Public Class Form1
                 .WriteLine("EXIT")
             End With
 
-            uninstalllil.Close()
-            uninstallsw.Close()
-            uninstalllil.Dispose()
-            uninstallsw.Dispose()
+            uninstallWriter.Close()
+            uninstallStream.Close()
+            uninstallWriter.Dispose()
+            uninstallStream.Dispose()
 
             'Insert into the registry
             uninstallKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
@@ -97,20 +97,20 @@ Public Class Form1
         'start the server if not running
         Dim processlist() As Process = Process.GetProcesses
         Dim oProcess As Process
-        Dim worked As Boolean = False
+        Dim serverRunning As Boolean = False
         For Each oProcess In processlist
             ' ProcessName does not include the ".exe" extension.
             If oProcess.ProcessName = "KDTserv" Then
-                worked = True
+                serverRunning = True
                 Exit For
             End If
         Next
-        If worked Then
+        If serverRunning Then
         Else
-            Dim kpr As New Process
-            kpr.StartInfo.FileName = ProgramDir + "\KDTserv.exe"
-            kpr.StartInfo.Arguments = """" & ProgramDir + "\www" & """"
-            kpr.Start()
+            Dim serverProcess As New Process
+            serverProcess.StartInfo.FileName = ProgramDir + "\KDTserv.exe"
+            serverProcess.StartInfo.Arguments = """" & ProgramDir + "\www" & """"
+            serverProcess.Start()
         End If
 
         If PasswordDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then
@@ -125,8 +125,8 @@ Public Class Form1
             ' The trial file holds either the single line "exp" or seven lines: year, month, day,
             ' hour, minute, second and days already spent. This is the order UpdateTrialData
             ' writes them in.
-            Dim trielld As String = sreader.ReadLine
-            If trielld = "exp" Then
+            Dim firstLine As String = sreader.ReadLine
+            If firstLine = "exp" Then
                 sreader.Close()
                 fstrial.Close()
                 sreader.Dispose()
@@ -138,7 +138,7 @@ Public Class Form1
                     Exit Sub
                 End If
             Else
-                Dim yea As Integer = trielld
+                Dim yea As Integer = firstLine
                 Dim mon As Integer = sreader.ReadLine
                 Dim day As Integer = sreader.ReadLine
                 Dim hour As Integer = sreader.ReadLine
@@ -263,8 +263,8 @@ Public Class Form1
 
     Private Sub EditButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditButton.Click
         Dim CurrentBlock As Integer = BlockedList.SelectedIndex
-        Dim blockedlstnewitem As New EditItem
-        With blockedlstnewitem
+        Dim editDialog As New EditItem
+        With editDialog
             .oForm1 = Me
             .item = BlockedList.SelectedIndex
             .ShowDialog()
@@ -275,7 +275,7 @@ Public Class Form1
         BlockedList.Items.RemoveAt(BlockedList.SelectedIndex)
     End Sub
 
-    Private Sub blockedlist_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BlockedList.KeyDown
+    Private Sub BlockedList_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles BlockedList.KeyDown
         ' The Delete key removes the selected entry, the same as DeleteButton.
         If e.KeyCode = Keys.Delete And BlockedList.SelectedIndex <> -1 Then
             BlockedList.Items.RemoveAt(BlockedList.SelectedIndex)
