@@ -30,7 +30,7 @@ Partial Class Form1
         Me.UninstallButton = New System.Windows.Forms.Button
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.ChagePasswordButton = New System.Windows.Forms.Button
+        Me.ChangePasswordButton = New System.Windows.Forms.Button
         Me.Button1 = New System.Windows.Forms.Button
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -153,7 +153,7 @@ Partial Class Form1
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.ChagePasswordButton)
+        Me.GroupBox2.Controls.Add(Me.ChangePasswordButton)
         Me.GroupBox2.Controls.Add(Me.UninstallButton)
         Me.GroupBox2.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.GroupBox2.Location = New System.Drawing.Point(236, 2)
@@ -163,18 +163,18 @@ Partial Class Form1
         Me.GroupBox2.TabStop = False
         Me.GroupBox2.Text = "Admin Options"
         '
-        'ChagePasswordButton
+        'ChangePasswordButton
         '
-        Me.ChagePasswordButton.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChagePasswordButton.Image = CType(resources.GetObject("ChagePasswordButton.Image"), System.Drawing.Image)
-        Me.ChagePasswordButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.ChagePasswordButton.Location = New System.Drawing.Point(12, 22)
-        Me.ChagePasswordButton.Name = "ChagePasswordButton"
-        Me.ChagePasswordButton.Size = New System.Drawing.Size(172, 33)
-        Me.ChagePasswordButton.TabIndex = 9
-        Me.ChagePasswordButton.Text = "Change Your Password"
-        Me.ChagePasswordButton.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.ChagePasswordButton.UseVisualStyleBackColor = True
+        Me.ChangePasswordButton.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ChangePasswordButton.Image = CType(resources.GetObject("ChangePasswordButton.Image"), System.Drawing.Image)
+        Me.ChangePasswordButton.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ChangePasswordButton.Location = New System.Drawing.Point(12, 22)
+        Me.ChangePasswordButton.Name = "ChangePasswordButton"
+        Me.ChangePasswordButton.Size = New System.Drawing.Size(172, 33)
+        Me.ChangePasswordButton.TabIndex = 9
+        Me.ChangePasswordButton.Text = "Change Your Password"
+        Me.ChangePasswordButton.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ChangePasswordButton.UseVisualStyleBackColor = True
         '
         'Button1
         '
@@ -233,7 +233,7 @@ Partial Class Form1
     Friend WithEvents UninstallButton As System.Windows.Forms.Button
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents ChagePasswordButton As System.Windows.Forms.Button
+    Friend WithEvents ChangePasswordButton As System.Windows.Forms.Button
     Friend WithEvents Button1 As System.Windows.Forms.Button
     Friend WithEvents LinkLabel1 As System.Windows.Forms.LinkLabel
 

@@ -282,7 +282,7 @@ Public Class Form1
         End If
     End Sub
 
-    Private Sub ChagePasswordButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChagePasswordButton.Click
+    Private Sub ChangePasswordButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangePasswordButton.Click
         Dim SetPassDialog As New SetPassDialog
         SetPassDialog.ShowDialog()
     End Sub

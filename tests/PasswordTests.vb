@@ -47,7 +47,7 @@ Public Class PasswordTests
     Public Sub MainWindowChangesThePassword()
         Dim main = LoggedIn()
         Using user As New User(User.Enter("PassBox", "new", "ConfirmBox", "new", "HintBox", "newer", "OK_Button"))
-            main.ChagePasswordButton.PerformClick()
+            main.ChangePasswordButton.PerformClick()
         End Using
         Assert.NotEqual("new", IO.File.ReadAllLines(AppDataFolder & "/gxq001.dll")(0))
         Using dialog As New PasswordDialog, user As New User(User.Enter("PassBox", "new", "OK_Button"))
