@@ -12,12 +12,11 @@ Public Class Form1
 
             'find uninstall key(s)
             Dim uninstallKey As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Uninstall", True)
-            ' This is the last index. With no subkeys it is -1 and the loop body never runs.
-            Dim numberSubKeys As Integer = uninstallKey.SubKeyCount - 1
-            Dim subKeyNames() As String = New String(numberSubKeys) {}
-            subKeyNames = uninstallKey.GetSubKeyNames
+            ' With no subkeys this is -1 and the loop body never runs.
+            Dim lastSubKeyIndex As Integer = uninstallKey.SubKeyCount - 1
+            Dim subKeyNames() As String = uninstallKey.GetSubKeyNames
             Dim nKeyIterator As Integer
-            For nKeyIterator = 0 To numberSubKeys
+            For nKeyIterator = 0 To lastSubKeyIndex
                 Dim iKey As RegistryKey = uninstallKey.OpenSubKey(subKeyNames(nKeyIterator))
                 If iKey.GetValue("DisplayName") = "EVLADOR Site Blocker" Then
                     uninstallKey.DeleteSubKey(subKeyNames(nKeyIterator))
@@ -206,15 +205,15 @@ Public Class Form1
             ' and the part after the first space becomes the list entry.
             If LineRead = "#begin site blocker" Then
                 Do
-                    Dim readLine2 As String = (StringReaderHosts.ReadLine)
-                    If readLine2 = "#end site blocker" Then
+                    Dim siteLine As String = StringReaderHosts.ReadLine
+                    If siteLine = "#end site blocker" Then
                         Exit While
                     End If
                     Dim spacelocation As Integer
                     ' With no space, IndexOf gives -1, so the offset is 0 and the whole line is
                     ' used.
-                    spacelocation = readLine2.IndexOf(" ") + 1
-                    BlockedList.Items.Add(readLine2.Substring(spacelocation))
+                    spacelocation = siteLine.IndexOf(" ") + 1
+                    BlockedList.Items.Add(siteLine.Substring(spacelocation))
                 Loop
             End If
         End While
@@ -262,7 +261,6 @@ Public Class Form1
     End Sub
 
     Private Sub EditButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EditButton.Click
-        Dim CurrentBlock As Integer = BlockedList.SelectedIndex
         Dim editDialog As New EditItem
         With editDialog
             .oForm1 = Me

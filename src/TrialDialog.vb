@@ -34,7 +34,7 @@ Public Class TrialDialog
         End Try
 
         If price <> "" Then
-            DescripLabel.Text = "You are currently running the 7-DAY TRIAL version of this software." + Chr(13) + Chr(10) + "To continue using it when the trial period is over, you must purchase" + Chr(13) + Chr(10) + "the full version for only " & price & ".  Click the 'Buy Now' button to do so."
+            DescripLabel.Text = "You are currently running the 7-DAY TRIAL version of this software." + vbCrLf + "To continue using it when the trial period is over, you must purchase" + vbCrLf + "the full version for only " & price & ".  Click the 'Buy Now' button to do so."
         End If
 
     End Sub
